@@ -16,7 +16,7 @@ Public Class AddAccount
 
         ' The password is encrypted before it is stored, and the tree node receives the same
         ' encrypted value.
-        Dim encpass As String = EncryptionClass.Encrypt(TextEdit2.Text, "eamultimate")
+        Dim encpass As String = EncryptionClass.Encrypt(TextEdit2.Text, "ENCRYPTION_KEY_PLACEHOLDER")
         Dim folderlist As String = "All Folders"
 
         'Load the connection string directly from the settings.
