@@ -524,6 +524,8 @@ Partial Public Class Form1
                                 TreeList1.Columns(6).Visible = False
                                 TreeList1.Columns(7).Visible = False
                                 TreeList1.ExportToText(path)
+                                TreeList1.Columns(7).Visible = True
+                                TreeList1.Columns(6).Visible = True
                                 TreeList1.Columns(5).Visible = True
                                 TreeList1.Columns(4).Visible = True
                                 TreeList1.Columns(3).Visible = True
