@@ -1,0 +1,111 @@
+Imports System.Reflection
+Imports System.Threading
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraEditors
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program through its own entry point on a thread of its own, as a user starts it,
+''' and runs a test's steps on that thread. A click is posted, since it may open a modal dialog;
+''' the test then waits for the dialog and answers it.
+''' </summary>
+Public Class AppDriver
+    Implements IDisposable
+
+    Public Shared ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "eamu-tests")
+    Public ReadOnly Main As Form1
+    Private ReadOnly uithread As Thread
+
+    Public Sub New()
+        Directory.CreateDirectory(Work)
+        AppDomain.CurrentDomain.SetData("DataDirectory", Work)
+        File.Delete(Path.Combine(Work, "AccountStore.accdb"))
+        Dim settings As Global.ExtractAnyMailUltimate.My.Settings = Global.ExtractAnyMailUltimate.My.Settings.Default
+        settings.FirstS = True
+        settings.lickey = ""
+        settings.VerifyMX = False
+        settings.DnsServer = "127.0.0.1:5353"
+        settings.LicenceServer = "http://127.0.0.1:8765/licence/"
+        settings.Save()
+        uithread = New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+        uithread.SetApartmentState(ApartmentState.STA)
+        uithread.Start()
+        Dim deadline As Date = Date.Now.AddSeconds(60)
+        Do While Main Is Nothing OrElse Not Main.IsHandleCreated
+            If Date.Now > deadline Then Throw New TimeoutException("The main window did not open.")
+            Thread.Sleep(100)
+            Try
+                Main = Application.OpenForms.OfType(Of Form1).FirstOrDefault()
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+        WaitUntil(Function() Main.Visible)
+    End Sub
+
+    Public Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    Public Sub Run(ByVal a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    Public Sub Click(ByVal item As BarItem)
+        Main.BeginInvoke(New Action(AddressOf item.PerformClick))
+    End Sub
+
+    Public Sub Click(ByVal button As Button)
+        Main.BeginInvoke(New Action(AddressOf button.PerformClick))
+    End Sub
+
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim deadline As Date = Date.Now.AddSeconds(seconds)
+        Do Until Run(condition)
+            If Date.Now > deadline Then Throw New TimeoutException("Waited in vain.")
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    Public Function WaitFor(Of T As Form)(Optional ByVal seconds As Integer = 30) As T
+        Dim found As T = Nothing
+        WaitUntil(Function()
+                      found = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                      Return found IsNot Nothing
+                  End Function, seconds)
+        Return found
+    End Function
+
+    ''' <summary>Waits for a message box (XtraMessageBox or MsgBox), answers it and returns its text.</summary>
+    Public Function Answer(Optional ByVal result As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 30) As String
+        Dim box As Form = Nothing
+        WaitUntil(Function()
+                      box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso (TypeOf f Is XtraMessageBoxForm OrElse f.GetType().Name = "MessageBoxForm"))
+                      Return box IsNot Nothing
+                  End Function, seconds)
+        Return Run(Function()
+                       Dim text As String
+                       If TypeOf box Is XtraMessageBoxForm Then
+                           text = box.Controls.Find("MessageLabel", True)(0).Text
+                       Else
+                           text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                       End If
+                       box.DialogResult = result
+                       Return text
+                   End Function)
+    End Function
+
+    ''' <summary>Answers the stand-in's file or folder dialog with a path (Nothing: Cancel).</summary>
+    Public Sub ChoosePath(ByVal path As String)
+        Dim dialog As XtraPathDialogForm = WaitFor(Of XtraPathDialogForm)()
+        Run(Sub()
+                dialog.Controls.Find("PathBox", True)(0).Text = path
+                CType(If(path Is Nothing, dialog.CancelButton, dialog.AcceptButton), Button).PerformClick()
+            End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Main.BeginInvoke(New Action(AddressOf Main.Close))
+        uithread.Join(TimeSpan.FromSeconds(30))
+    End Sub
+End Class
