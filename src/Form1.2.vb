@@ -394,7 +394,6 @@ Partial Public Class Form1
             If TreeList2.Nodes.Count > current1 + 1 Then
                 current1 += 1
                 oldvalue1 = 0
-                Dim password As String = EncryptionClass.Decrypt(TreeList2.Nodes(current1)("Password").ToString, "ENCRYPTION_KEY_PLACEHOLDER")
                 Dim mailaccount As TypeClass.EmailIDToExtraction = returnmaildetail(TreeList2.Nodes(current1))
                 MemoEdit1.AppendLine("Extraction started for: " & TreeList2.GetRowCellValue(TreeList2.Nodes(current1), "EmailID").ToString)
                 BackgroundWorker2.RunWorkerAsync(mailaccount)
