@@ -84,7 +84,7 @@ Namespace DevExpress.XtraBars
         Friend Overridable Sub UpdateView(c As Control)
             c.Text = Caption
         End Sub
-        Protected Sub Changed()
+        Friend Sub Changed()
             For Each v In _views.ToArray()
                 If Not v.IsDisposed Then UpdateView(v)
             Next

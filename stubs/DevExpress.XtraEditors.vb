@@ -193,7 +193,9 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Function Add(value As Object, Optional isChecked As Boolean = False) As Integer
-            Return owner.BaseItems.Add(New CheckedListBoxItem(value), isChecked)
+            Dim index = owner.BaseItems.Add(New CheckedListBoxItem(value))
+            If isChecked Then owner.SetItemChecked(index, True)
+            Return index
         End Function
 
         Public Sub Clear()

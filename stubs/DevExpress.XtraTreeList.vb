@@ -62,12 +62,25 @@ Namespace DevExpress.XtraTreeList
         Inherits Control
         Implements ISupportInitialize
 
-        Private ReadOnly view As New ListView With {.Dock = DockStyle.Fill, .View = System.Windows.Forms.View.Details, .VirtualMode = True,
+        Private ReadOnly view As New RowView With {.Dock = DockStyle.Fill, .View = System.Windows.Forms.View.Details, .VirtualMode = True,
             .FullRowSelect = True, .MultiSelect = True, .HideSelection = False, .GridLines = True}
         Friend ReadOnly Rows As New List(Of TreeListNode)
         Private updating As Integer
+        Private columnsStale, rowsStale As Boolean
         ''' <summary>Set while the code itself changes the ListView, so its events do not echo back.</summary>
         Private syncing As Boolean
+
+        ''' <summary>Keeps Shift+arrow keys in the list, which Mono would otherwise use to move the focus on.</summary>
+        Private Class RowView
+            Inherits ListView
+            Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+                Select Case keyData And Keys.KeyCode
+                    Case Keys.Up, Keys.Down, Keys.PageUp, Keys.PageDown, Keys.Home, Keys.End
+                        Return True
+                End Select
+                Return MyBase.IsInputKey(keyData)
+            End Function
+        End Class
 
         Public ReadOnly Property Columns As New TreeListColumnCollection(Me)
         Public ReadOnly Property Nodes As New TreeListNodes(Me)
@@ -94,6 +107,7 @@ Namespace DevExpress.XtraTreeList
             AddHandler view.RetrieveVirtualItem, AddressOf RetrieveItem
             AddHandler view.SelectedIndexChanged, AddressOf ViewSelectionChanged
             AddHandler view.VirtualItemsSelectionRangeChanged, AddressOf ViewSelectionChanged
+            AddHandler view.VisibleChanged, Sub() Sync()
         End Sub
 
         Public ReadOnly Property AllNodesCount As Integer
@@ -143,9 +157,7 @@ Namespace DevExpress.XtraTreeList
 
         Public Sub EndUpdate()
             updating = Math.Max(updating - 1, 0)
-            If updating > 0 Then Return
-            ColumnsChanged()
-            RowsChanged()
+            Sync()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -175,26 +187,41 @@ Namespace DevExpress.XtraTreeList
         End Function
 
         Friend Sub ColumnsChanged()
-            If updating > 0 Then Return
-            view.BeginUpdate()
-            view.Columns.Clear()
-            For Each c In Shown()
-                view.Columns.Add(c.Caption, c.Width)
-            Next
-            view.EndUpdate()
+            columnsStale = True
+            Sync()
         End Sub
 
-        ''' <summary>Shows the rows again and puts the nodes' selection back on the ListView.</summary>
         Friend Sub RowsChanged()
-            If updating > 0 Then Return
-            syncing = True
-            view.VirtualListSize = Rows.Count
-            If view.SelectedIndices.Count > 0 Then view.SelectedIndices.Clear()
-            For i = 0 To Rows.Count - 1
-                If Rows(i).Selected Then view.SelectedIndices.Add(i)
-            Next
-            syncing = False
-            view.Invalidate()
+            rowsStale = True
+            Sync()
+        End Sub
+
+        ''' <summary>
+        ''' Brings the ListView up to date: headers, rows and the nodes' selection. Waits for EndUpdate
+        ''' and for the list to be visible, as Mono loses the headers of a hidden ListView that changes.
+        ''' </summary>
+        Private Sub Sync()
+            If updating > 0 OrElse Not view.Visible Then Return
+            If columnsStale Then
+                columnsStale = False
+                view.BeginUpdate()
+                view.Columns.Clear()
+                For Each c In Shown()
+                    view.Columns.Add(c.Caption, c.Width)
+                Next
+                view.EndUpdate()
+            End If
+            If rowsStale Then
+                rowsStale = False
+                syncing = True
+                view.VirtualListSize = Rows.Count
+                If view.SelectedIndices.Count > 0 Then view.SelectedIndices.Clear()
+                For i = 0 To Rows.Count - 1
+                    If Rows(i).Selected Then view.SelectedIndices.Add(i)
+                Next
+                syncing = False
+                view.Invalidate()
+            End If
         End Sub
 
         Friend Sub CellsChanged()
@@ -202,12 +229,8 @@ Namespace DevExpress.XtraTreeList
         End Sub
 
         Private Sub RetrieveItem(sender As Object, e As RetrieveVirtualItemEventArgs)
-            Dim cols = Shown()
-            Dim node = Rows(e.ItemIndex)
-            e.Item = New ListViewItem(If(cols.Length = 0, "", CellText(node, cols(0))))
-            For i = 1 To cols.Length - 1
-                e.Item.SubItems.Add(CellText(node, cols(i)))
-            Next
+            Dim cols = If(e.ItemIndex < Rows.Count, Shown(), {})
+            e.Item = New ListViewItem(cols.Select(Function(c) CellText(Rows(e.ItemIndex), c)).DefaultIfEmpty("").ToArray())
         End Sub
 
         Private Sub ViewSelectionChanged(sender As Object, e As EventArgs)

@@ -13,7 +13,7 @@ Imports DevExpress.XtraEditors
 Public Class AppDriver
     Implements IDisposable
 
-    Public Shared ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "eamu-tests")
+    Public Shared ReadOnly Work As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "work")
     Public ReadOnly Main As Form1
     Private ReadOnly uithread As Thread
 
@@ -28,7 +28,14 @@ Public Class AppDriver
         settings.DnsServer = "127.0.0.1:5353"
         settings.LicenceServer = "http://127.0.0.1:8765/licence/"
         settings.Save()
-        uithread = New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+        uithread = New Thread(Sub()
+                                  ' Mono posts every Await and BackgroundWorker completion through one control
+                                  ' made on the first UI thread; a later start needs one of its own thread.
+                                  Dim post As New Control
+                                  post.CreateControl()
+                                  GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, post)
+                                  GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+                              End Sub)
         uithread.SetApartmentState(ApartmentState.STA)
         uithread.Start()
         Dim deadline As Date = Date.Now.AddSeconds(60)
