@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Asks whether to verify the domains' MX records. The choice is kept in the VerifyMX setting,
-''' since the extraction reads CheckEdit1 on its own thread, where the default instance is a
-''' new form that takes its value from the setting.
+''' since the extraction reads CheckEdit1 on a thread of its own, where the default instance is
+''' a new form that takes its value from the setting.
 ''' </summary>
 Public Class EnableMXForm
     Public Sub New()

@@ -159,7 +159,9 @@ Partial Public Class Form1
         disableall()
         StatusDesc.Caption = "Task running..."
         Try
-            Await Task.Run(Sub() job(token))
+            ' A thread of its own: ExtractFromExcelAsync reads EnableMXForm's default instance
+            ' there, which is then made anew and takes the current choice.
+            Await Task.Factory.StartNew(Sub() job(token), TaskCreationOptions.LongRunning)
         Catch ex As Exception
             MemoEdit1.AppendLine("Error-" & ex.Message)
         End Try
