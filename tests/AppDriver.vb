@@ -83,14 +83,14 @@ Public Class AppDriver
         Return found
     End Function
 
-    ''' <summary>Waits for a message box (XtraMessageBox or MsgBox), answers it and returns its text.</summary>
+    ''' <summary>Waits for a message box (XtraMessageBox or MsgBox), answers it, waits until it has closed and returns its text.</summary>
     Public Function Answer(Optional ByVal result As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 30) As String
         Dim box As Form = Nothing
         WaitUntil(Function()
                       box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso (TypeOf f Is XtraMessageBoxForm OrElse f.GetType().Name = "MessageBoxForm"))
                       Return box IsNot Nothing
                   End Function, seconds)
-        Return Run(Function()
+        Answer = Run(Function()
                        Dim text As String
                        If TypeOf box Is XtraMessageBoxForm Then
                            text = box.Controls.Find("MessageLabel", True)(0).Text
@@ -100,6 +100,7 @@ Public Class AppDriver
                        box.DialogResult = result
                        Return text
                    End Function)
+        WaitUntil(Function() Not Application.OpenForms.Cast(Of Form).Contains(box))
     End Function
 
     ''' <summary>Answers the stand-in's file or folder dialog with a path (Nothing: Cancel).</summary>
@@ -109,6 +110,7 @@ Public Class AppDriver
                 dialog.Controls.Find("PathBox", True)(0).Text = path
                 CType(If(path Is Nothing, dialog.CancelButton, dialog.AcceptButton), Button).PerformClick()
             End Sub)
+        WaitUntil(Function() Not Application.OpenForms.Cast(Of Form).Contains(dialog))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
