@@ -114,7 +114,12 @@ Public Class AppDriver
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Main.BeginInvoke(New Action(AddressOf Main.Close))
+        ' Dialogs that a test left open first, then the main window.
+        Main.BeginInvoke(New Action(Sub()
+                                        For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+                                            open.Close()
+                                        Next
+                                    End Sub))
         uithread.Join(TimeSpan.FromSeconds(30))
     End Sub
 End Class
