@@ -17,17 +17,22 @@ Public Class AppDriver
     Public ReadOnly Main As Form1
     Private ReadOnly uithread As Thread
 
-    Public Sub New()
+    ''' <param name="fresh">True: a new user's account store and settings store (MX look-ups at the test DNS server); False: what the last start left.</param>
+    Public Sub New(Optional ByVal fresh As Boolean = True)
         Directory.CreateDirectory(Work)
         AppDomain.CurrentDomain.SetData("DataDirectory", Work)
-        File.Delete(Path.Combine(Work, "AccountStore.accdb"))
-        Dim settings As Global.ExtractAnyMailUltimate.My.Settings = Global.ExtractAnyMailUltimate.My.Settings.Default
-        settings.FirstS = True
-        settings.lickey = ""
-        settings.VerifyMX = False
-        settings.DnsServer = "127.0.0.1:5353"
-        settings.LicenceServer = "http://127.0.0.1:8765/licence/"
-        settings.Save()
+        If fresh Then
+            File.Delete(Path.Combine(Work, "AccountStore.accdb"))
+            ' Mono's settings provider keeps the store in LocalApplicationData\<company>\<assembly>_<evidence>_<hash>.
+            Dim local As DirectoryInfo = Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
+            For Each store As DirectoryInfo In local.GetDirectories().SelectMany(Function(d) d.GetDirectories(GetType(AppDriver).Assembly.GetName().Name & "_*"))
+                store.Delete(True)
+            Next
+            Dim settings As Global.ExtractAnyMailUltimate.My.Settings = Global.ExtractAnyMailUltimate.My.Settings.Default
+            settings.Reload()
+            settings.DnsServer = "127.0.0.1:5353"
+            settings.Save()
+        End If
         uithread = New Thread(Sub()
                                   ' Mono posts every Await and BackgroundWorker completion through one control
                                   ' made on the first UI thread; a later start needs one of its own thread.

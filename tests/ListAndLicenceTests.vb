@@ -105,17 +105,18 @@ Public Class ListAndLicenceTests
     End Sub
 
     ''' <summary>
-    ''' The first start only clears FirstS; a later one shows FreeVersion. Register refuses a key
-    ''' the server rejects and says so when the server cannot be reached; without a licence every
-    ''' export opens Register instead of the save dialog.
+    ''' The first start only clears FirstS; after its window is closed, the next start shows
+    ''' FreeVersion. Register refuses a key the server rejects and says so when the server cannot
+    ''' be reached; without a licence every export opens Register instead of the save dialog.
     ''' </summary>
     <Fact>
     Public Sub Licence_StartCheckRegisterAndExport()
         Using app As New AppDriver
-            Dim main As Form1 = app.Main
             app.WaitUntil(Function() Not New Global.ExtractAnyMailUltimate.My.Settings().FirstS, 20)
-            app.Run(Sub() main.Timer2.Enabled = True)
-            app.Click(app.WaitFor(Of FreeVersion)().SimpleButton3)
+        End Using
+        Using app As New AppDriver(False)
+            Dim main As Form1 = app.Main
+            app.Click(app.WaitFor(Of FreeVersion)(20).SimpleButton3)
             app.WaitUntil(Function() Not Application.OpenForms.OfType(Of FreeVersion).Any(Function(f) f.Visible))
 
             app.Click(main.BarButtonItem12)

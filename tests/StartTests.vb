@@ -25,7 +25,7 @@ Public Class StartTests
                              End Function)
         End Using
         UserLookAndFeel.Default.SetSkinStyle("WXI", "")
-        Using app As New AppDriver
+        Using app As New AppDriver(False)
             Assert.Equal(chosen, app.Run(Function() UserLookAndFeel.Default.ActiveSvgPaletteName))
             Assert.NotEqual("", chosen)
         End Using

@@ -12,6 +12,22 @@ Namespace My
 
         Public Shared ReadOnly Property AccountStoreConnectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\AccountStore.accdb"
 
+        ''' <summary>
+        ''' Writes only what this instance changed over what is stored, as the program's several
+        ''' instances need; Mono's provider would write every setting of this instance.
+        ''' </summary>
+        Public Overrides Sub Save()
+            Dim changed As New Dictionary(Of String, Object)
+            For Each value As SettingsPropertyValue In PropertyValues
+                If value.IsDirty Then changed(value.Name) = value.PropertyValue
+            Next
+            Reload()
+            For Each setting As SettingsProperty In Properties
+                Me(setting.Name) = If(changed.ContainsKey(setting.Name), changed(setting.Name), Me(setting.Name))
+            Next
+            MyBase.Save()
+        End Sub
+
         <UserScopedSetting(), DefaultSettingValue("")>
         Public Property ApplicationSkinName As String
             Get
@@ -22,7 +38,7 @@ Namespace My
             End Set
         End Property
 
-        ''' <summary>True until the first start has run the licence check once.</summary>
+        ''' <summary>True until the first start is past; that start skips the licence check.</summary>
         <UserScopedSetting(), DefaultSettingValue("True")>
         Public Property FirstS As Boolean
             Get
