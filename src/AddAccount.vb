@@ -68,7 +68,7 @@ Public Class AddAccount
             cmdinsert.Parameters.AddWithValue("?", LookUpEdit1.Text)
             cmdinsert.Parameters.AddWithValue("?", encpass)
             cmdinsert.Parameters.AddWithValue("?", TextEdit3.Text)
-            cmdinsert.Parameters.AddWithValue("?", LookUpEdit1.Text.Split("@"c)(1))
+            cmdinsert.Parameters.AddWithValue("?", If(LookUpEdit1.Text.Contains("@"), LookUpEdit1.Text.Split("@"c)(1), ""))
             cmdinsert.Parameters.AddWithValue("?", folderlist)
             Dim recordsaffected As Integer = cmdinsert.ExecuteNonQuery()
 

@@ -100,7 +100,8 @@ Public Class AccountTests
             Assert.Equal("Select the account to edit in the Account List(s) tab.", Press(app, app.Main.BarButtonItem43))
             app.Click(app.Main.BarButtonItem41)
             Dim d = app.WaitFor(Of AddAccount)()
-            Fill(app, d, "p@example.org")
+            ' A user name with no domain is stored and listed too.
+            Fill(app, d, "p")
             app.Click(d.SimpleButton2)
             app.WaitUntil(Function() Not d.Modal)
             app.Click(app.Main.BarButtonItem42)
