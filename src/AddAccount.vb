@@ -149,12 +149,13 @@ Public Class AddAccount
                             Me.CheckEdit4.Checked = CBool(dr2.Item(3))
                             DevExpress.XtraEditors.XtraMessageBox.Show("Settings loaded.", "Extract Any Mail Ultimate", MessageBoxButtons.OK)
                             Me.TextEdit2.Focus()
-                            dr2.Close()
                         End If
+                        dr2.Close()
 
                     End If
 
                 End If
+                conn.Close()
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("You must enter a valid account email.", "Extract Any Mail Ultimate", MessageBoxButtons.OK)
             End If
