@@ -29,12 +29,12 @@ Partial Public Class Form1
 
     Private Sub BarButtonItem4_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem4.ItemClick
         GeneralToolbarOperation.delete(XtraTabControl1.SelectedTabPageIndex)
-        StatusDesc.Caption = "Total: " & TreeList1.Selection.Count
+        StatusDesc.Caption = "Total: " & TreeList1.Nodes.Count
     End Sub
 
     Private Sub BarButtonItem5_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem5.ItemClick
         GeneralToolbarOperation.deleteall(XtraTabControl1.SelectedTabPageIndex)
-        StatusDesc.Caption = "Total: " & TreeList1.Selection.Count
+        StatusDesc.Caption = "Total: " & TreeList1.Nodes.Count
     End Sub
 
     Private Sub BarButtonItem13_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem13.ItemClick
