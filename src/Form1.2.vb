@@ -145,7 +145,7 @@ Partial Public Class Form1
 
     Private Sub BarButtonItem10_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem10.ItemClick
         If TreeList2.Nodes.Count > 0 Then
-            CollectParameters.ShowDialog(Me)
+            If CollectParameters.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
             processemailbody = CollectParameters.CheckEdit1.Checked
             processattachment = CollectParameters.CheckEdit2.Checked
             donotmarkasread = CollectParameters.CheckEdit3.Checked
@@ -242,6 +242,7 @@ Partial Public Class Form1
             imapmodule1.Getemailbundle()
             If imapmodule1.Issuccess = False Then
                 e.Result = imapmodule1.Errordetails
+                e.Cancel = BackgroundWorker2.CancellationPending
                 Return
             End If
         Else
@@ -252,9 +253,12 @@ Partial Public Class Form1
             mailmanmodule1.Getemailbundle()
             If mailmanmodule1.Issuccess = False Then
                 e.Result = mailmanmodule1.Errordetails
+                e.Cancel = BackgroundWorker2.CancellationPending
                 Return
             End If
         End If
+        ' Cancel Task cancels the worker too, so that no further account is started.
+        e.Cancel = BackgroundWorker2.CancellationPending
         ' This text must match the Case in BackgroundWorker2_RunWorkerCompleted exactly. Any other
         ' result is logged as an error.
         e.Result = "Successfully Completed"
@@ -461,9 +465,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BarButtonItem19_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem19.ItemClick
-        ' IMAP and POP tasks stop only when the modules read Cancelcurrenttask. BackgroundWorker2
-        ' itself is not cancelled.
+        ' IMAP and POP tasks stop when the modules read Cancelcurrenttask; cancelling BackgroundWorker2
+        ' keeps the next account from being started.
         If BackgroundWorker2.IsBusy Then
+            BackgroundWorker2.CancelAsync()
             If Not imapmodule1 Is Nothing Then
                 imapmodule1.Cancelcurrenttask = True
             End If

@@ -96,9 +96,17 @@ Public Class TaskTests
     End Sub
 
     <Fact>
-    Public Sub CancelTask_WhileAnAccountIsRead_StopsAtItsNextMessage()
+    Public Sub CancelTask_WhileAnAccountIsRead_StopsAtItsNextMessageAndStartsNoOther()
         Using app As New AppDriver
             Add(app, "IMAP", 143, "secret", "INBOX")
+            Add(app, "POP", 110, "secret", "All Folders")
+            ' Its options dialog closed without Start: no task runs.
+            app.Click(app.Main.BarButtonItem10)
+            Dim dlg As CollectParameters = app.WaitFor(Of CollectParameters)()
+            app.Run(Sub() dlg.Close())
+            app.WaitUntil(Function() Not dlg.Visible)
+            Thread.Sleep(1000)
+            Assert.Equal("", Log(app))
             ' The first report of the task holds the UI thread: the worker waits there to hand
             ' over the first message's addresses; Cancel Task is clicked before it goes on.
             Dim held As Boolean = False
@@ -110,9 +118,10 @@ Public Class TaskTests
                     app.Main.BarButtonItem19.PerformClick()
                 End Sub)
             Start(app, False, "", True)
-            Assert.Equal("The task has been Completed. 4 Email ID(s) found.", app.Answer(seconds:=60))
+            Assert.Equal("The task has been Cancelled. 4 Email ID(s) found.", app.Answer(seconds:=60))
             Assert.Contains("Task cancelled", Log(app))
-            Assert.Contains("Successful-test@example.org", Log(app))
+            Assert.DoesNotContain("Extraction started for", Log(app))
+            Assert.Equal("0", app.Run(Function() CStr(app.Main.TreeList2.Nodes(1).GetValue("Count"))))
         End Using
     End Sub
 End Class
