@@ -13,17 +13,17 @@ Public Class ExtractFromExcelAsync
     ''' the lists always stay the same length.
     ''' </summary>
     Dim emailtypeclass As emaildata = Nothing
-    Dim cha As New Chilkat.StringArray
+    Dim uniqueemails As New Chilkat.StringArray
     Public Event ProgressUpdated As Action(Of TypeClass.emaildata)
     Public Event ProgressMessage As Action(Of String)
     Public Event ProgressPercent As Action(Of Double)
 
     Public Sub ExtractFromExcel(filename As String, safefilename As String, cancellationToken As CancellationToken)
 
-        cha.Clear()
+        uniqueemails.Clear()
         ' With Unique set, Append drops repeated addresses, so Count is the number of distinct
         ' addresses found.
-        cha.Unique = True
+        uniqueemails.Unique = True
         RaiseEvent ProgressMessage("Extracting emails from Excel File.")
         Using stream = File.Open(filename, FileMode.Open, FileAccess.Read)
             Using reader = ExcelReaderFactory.CreateReader(stream)
@@ -41,7 +41,7 @@ Public Class ExtractFromExcelAsync
                                         Dim matches As MatchCollection
                                         matches = ExtractEmailFromEmailBody.Extractregularexpression(reader.GetString(i))
                                         For Each match As Match In matches
-                                            cha.Append(match.Value)
+                                            uniqueemails.Append(match.Value)
                                         Next match
                                     End If
                                 End If
@@ -52,17 +52,16 @@ Public Class ExtractFromExcelAsync
             End Using
         End Using
 
-        RaiseEvent ProgressMessage("Email extraction from Excel File completed. " & cha.Count & "emails found.")
+        RaiseEvent ProgressMessage("Email extraction from Excel File completed. " & uniqueemails.Count & "emails found.")
 
         clearemailtypeclass()
         ' The setting is read once, so changing it during a run has no effect on that run.
-        Dim chk As Boolean =   EnableMXForm.CheckEdit1.Checked
-        Dim e As Integer = 0
+        Dim checkmx As Boolean = EnableMXForm.CheckEdit1.Checked
+        Dim added As Integer = 0
 
         ' When no address was found the loop does not run, so the percentage below never divides
         ' by zero.
-        For i As Integer = 0 To cha.Count - 1
-            ' Add a cancellation check here.
+        For i As Integer = 0 To uniqueemails.Count - 1
             If cancellationToken.IsCancellationRequested Then
                 ' Cancelling drops the partly filled batch and raises no final progress events.
                 Exit Sub
@@ -71,20 +70,20 @@ Public Class ExtractFromExcelAsync
             ' A batch is sent before index i is added, so it holds the addresses from i-100 to
             ' i-1. At i = 0 an empty batch is sent.
             If i Mod 100 = 0 Then  ' every 100 addressed added
-                e = i
+                added = i
                 RaiseEvent ProgressUpdated(emailtypeclass)
-                RaiseEvent ProgressMessage("Added " & e & " emails.")
+                RaiseEvent ProgressMessage("Added " & added & " emails.")
                 ' VB "/" is floating division; for example, 200 of 250 addresses gives 80.
-                RaiseEvent ProgressPercent(e * 100 / cha.Count)
+                RaiseEvent ProgressPercent(added * 100 / uniqueemails.Count)
                 clearemailtypeclass()
             End If
-            If chk = True Then
+            If checkmx = True Then
                 ' An address that fails the MX check is dropped but still counts towards the next
                 ' batch, so a batch can hold fewer than 100.
                 Dim mxf As New VerifyMX
-                Dim ismxvalid  =    mxf.HasValidMX(cha.GetString(i))
+                Dim ismxvalid = mxf.HasValidMX(uniqueemails.GetString(i))
                 If ismxvalid = True Then
-                    emailtypeclass.emailid.Add(cha.GetString(i))
+                    emailtypeclass.emailid.Add(uniqueemails.GetString(i))
                         ' For From Text and Excel File
                         emailtypeclass.emailname.Add("")
                         ' - For File From Text and Excel File
@@ -100,7 +99,7 @@ Public Class ExtractFromExcelAsync
 
                 End If
             Else
-                emailtypeclass.emailid.Add(cha.GetString(i))
+                emailtypeclass.emailid.Add(uniqueemails.GetString(i))
                     'For From Text and Excel File
                     emailtypeclass.emailname.Add("")
                     emailtypeclass.subject.Add("From file")
@@ -112,9 +111,9 @@ Public Class ExtractFromExcelAsync
             End If
         Next
         RaiseEvent ProgressUpdated(emailtypeclass)
-        ' With the MX check off and 250 addresses, e is 200 and the last batch holds 50, so this
+        ' With the MX check off and 250 addresses, added is 200 and the last batch holds 50, so this
         ' reports 250.
-        RaiseEvent ProgressMessage("Added " & e + emailtypeclass.emailaccount.Count & " emails.")
+        RaiseEvent ProgressMessage("Added " & added + emailtypeclass.emailaccount.Count & " emails.")
         RaiseEvent ProgressPercent(100)
 
 
@@ -146,10 +145,10 @@ Public Class ExtractFromExcelAsync
         ' call.
         clearemailtypeclass()
 
-        ' cha is a field shared by all three methods, so each run must empty it first.
-        cha.Clear()
+        ' uniqueemails is a field shared by all three methods, so each run must empty it first.
+        uniqueemails.Clear()
         Dim str As New Chilkat.StringArray
-        cha.Unique = True
+        uniqueemails.Unique = True
         RaiseEvent ProgressMessage("Extracting emails from File.")
         ' Each line is matched on its own, so an address broken across a line break is not found.
         str.LoadFromFile(filename)
@@ -159,30 +158,29 @@ Public Class ExtractFromExcelAsync
         
             matches = ExtractEmailFromEmailBody.Extractregularexpression(str.GetString(i))
             For Each match As Match In matches
-                cha.Append(match.Value)
+                uniqueemails.Append(match.Value)
             Next match
 
         Next
-        Dim chk As Boolean = EnableMXForm.CheckEdit1.Checked
-        Dim e As Integer = 0
-        For i As Integer = 0 To cha.Count - 1
-            ' Add a cancellation check here.
+        Dim checkmx As Boolean = EnableMXForm.CheckEdit1.Checked
+        Dim added As Integer = 0
+        For i As Integer = 0 To uniqueemails.Count - 1
             If cancellationToken.IsCancellationRequested Then
                 Exit Sub
             End If
 
             If i Mod 100 = 0 Then  ' every 100 addressed added
-                e = i
+                added = i
                 RaiseEvent ProgressUpdated(emailtypeclass)
-                RaiseEvent ProgressMessage("Added " & e & " emails.")
-                RaiseEvent ProgressPercent(e * 100 / cha.Count)
+                RaiseEvent ProgressMessage("Added " & added & " emails.")
+                RaiseEvent ProgressPercent(added * 100 / uniqueemails.Count)
                 clearemailtypeclass()
             End If
-            If chk = True Then
+            If checkmx = True Then
                 Dim mxf As New VerifyMX
-                Dim ismxvalid = mxf.HasValidMX(cha.GetString(i))
+                Dim ismxvalid = mxf.HasValidMX(uniqueemails.GetString(i))
                 If ismxvalid = True Then
-                    emailtypeclass.emailid.Add(cha.GetString(i))
+                    emailtypeclass.emailid.Add(uniqueemails.GetString(i))
                     ' For From Text and Excel File
                     emailtypeclass.emailname.Add("")
                     ' - For File From Text and Excel File
@@ -198,7 +196,7 @@ Public Class ExtractFromExcelAsync
 
                 End If
             Else
-                emailtypeclass.emailid.Add(cha.GetString(i))
+                emailtypeclass.emailid.Add(uniqueemails.GetString(i))
                 'For From Text and Excel File
                 emailtypeclass.emailname.Add("")
                 emailtypeclass.subject.Add("From file")
@@ -211,7 +209,7 @@ Public Class ExtractFromExcelAsync
         Next
 
         RaiseEvent ProgressUpdated(emailtypeclass)
-        RaiseEvent ProgressMessage("Added " & e + emailtypeclass.emailaccount.Count & " emails.")
+        RaiseEvent ProgressMessage("Added " & added + emailtypeclass.emailaccount.Count & " emails.")
         RaiseEvent ProgressPercent(100)
 
 
@@ -224,9 +222,9 @@ Public Class ExtractFromExcelAsync
 
         clearemailtypeclass()
 
-        cha.Clear()
+        uniqueemails.Clear()
         Dim str As New Chilkat.StringArray
-        cha.Unique = True
+        uniqueemails.Unique = True
      
         str.LoadFromText(filecontent)
     
@@ -236,31 +234,30 @@ Public Class ExtractFromExcelAsync
             
             matches = ExtractEmailFromEmailBody.Extractregularexpression(str.GetString(i))
             For Each match As Match In matches
-                cha.Append(match.Value)
+                uniqueemails.Append(match.Value)
             Next match
 
         Next
-        Dim chk As Boolean = EnableMXForm.CheckEdit1.Checked
-        Dim e As Integer = 0
-        For i As Integer = 0 To cha.Count - 1
-            ' Add a cancellation check here.
+        Dim checkmx As Boolean = EnableMXForm.CheckEdit1.Checked
+        Dim added As Integer = 0
+        For i As Integer = 0 To uniqueemails.Count - 1
             If cancellationToken.IsCancellationRequested Then
                 Exit Sub
             End If
             
             If i Mod 100 = 0 Then  ' every 100 addressed added
-                e = i
+                added = i
                 RaiseEvent ProgressUpdated(emailtypeclass)
-                RaiseEvent ProgressMessage("Added " & e & " emails.")
-                RaiseEvent ProgressPercent(e * 100 / cha.Count)
+                RaiseEvent ProgressMessage("Added " & added & " emails.")
+                RaiseEvent ProgressPercent(added * 100 / uniqueemails.Count)
                 clearemailtypeclass()
                 ' Includes updating progress bar.
             End If
-            If chk = True Then
+            If checkmx = True Then
                 Dim mxf As New VerifyMX
-                Dim ismxvalid = mxf.HasValidMX(cha.GetString(i))
+                Dim ismxvalid = mxf.HasValidMX(uniqueemails.GetString(i))
                 If ismxvalid = True Then
-                    emailtypeclass.emailid.Add(cha.GetString(i))
+                    emailtypeclass.emailid.Add(uniqueemails.GetString(i))
                     ' For From Text and Excel File
                     emailtypeclass.emailname.Add("")
                     ' - For File From Text and Excel File
@@ -276,7 +273,7 @@ Public Class ExtractFromExcelAsync
 
                 End If
             Else
-                emailtypeclass.emailid.Add(cha.GetString(i))
+                emailtypeclass.emailid.Add(uniqueemails.GetString(i))
                 'For From Text and Excel File
                 emailtypeclass.emailname.Add("")
                 emailtypeclass.subject.Add("From file")
@@ -288,7 +285,7 @@ Public Class ExtractFromExcelAsync
             End If
         Next
         RaiseEvent ProgressUpdated(emailtypeclass)
-        RaiseEvent ProgressMessage("Added " & e + emailtypeclass.emailaccount.Count & " emails.")
+        RaiseEvent ProgressMessage("Added " & added + emailtypeclass.emailaccount.Count & " emails.")
         RaiseEvent ProgressPercent(100)
 
 
