@@ -9,7 +9,7 @@ Partial Public Class Form1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Private WithEvents imapmodule1 As GetEmailFromAccount
-    Private WithEvents mailmanmodule1 As GetEmailFromAccountPop
+    Private WithEvents popmodule1 As GetEmailFromAccountPop
     Private WithEvents extractfromexcelcls As ExtractFromExcelAsync
     Dim attachdir As String = ""
 
@@ -63,24 +63,22 @@ Partial Public Class Form1
     Public Sub Performremoveduplicatesperprocess()
         ' Snapshot of EmailID values in node order. The indexes the worker returns are positions
         ' in this list.
-        Dim x As ArrayList = New ArrayList
+        Dim emailids As ArrayList = New ArrayList
         For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In TreeList1.Nodes
-            x.Add(TreeList1.GetRowCellValue(n, "EmailID"))
+            emailids.Add(TreeList1.GetRowCellValue(n, "EmailID"))
         Next
         StatusDesc.Caption = "Killing Duplicates..."
         disableall()
         ' Hiding the ribbon pages stops another task from being started while this one runs.
-        BackgroundWorker1.RunWorkerAsync(x)
+        BackgroundWorker1.RunWorkerAsync(emailids)
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
         If worker.CancellationPending = True Then e.Cancel = True
-        Dim receivedItems As ArrayList = New ArrayList
-        receivedItems = CType(e.Argument, ArrayList)
+        Dim receivedItems As ArrayList = CType(e.Argument, ArrayList)
         Dim val As Integer
         Dim items As String = ""
-        Dim newList2 As ArrayList = New ArrayList
         Dim fnewItems As HashSet(Of String) = New HashSet(Of String)
 
         For val = 0 To receivedItems.Count - 1
@@ -104,8 +102,6 @@ Partial Public Class Form1
         e.Result = items
         receivedItems.Clear()
         receivedItems = Nothing
-        newList2.Clear()
-        newList2 = Nothing
 
     End Sub
 
@@ -124,12 +120,11 @@ Partial Public Class Form1
             res = res.Substring(1)
             items = Microsoft.VisualBasic.Split(res, ",")
             For Each bitem As String In items
-                res = bitem
                 ' Duplicate indexes refer to the row order captured when the worker started. Each
                 ' earlier removal shifts later rows up by one, so counter is subtracted. For
                 ' duplicates at 3 and 7: remove 3, then 7 - 1 = 6. Rows must not be added or
                 ' removed while the worker runs.
-                TreeList1.Nodes.RemoveAt(CInt(Val(res) - counter))
+                TreeList1.Nodes.RemoveAt(CInt(Val(bitem) - counter))
                 counter += 1
                 ' Every 100 removals the UI thread sleeps for 2 seconds, so the form does not
                 ' respond during that pause.
@@ -190,28 +185,28 @@ Partial Public Class Form1
         RibbonPage5.Visible = True
         ribbonControl1.SelectedPage = RibbonPage5
     End Sub
-    Public Function returnmaildetail(ByVal fnod As DevExpress.XtraTreeList.Nodes.TreeListNode) As TypeClass.EmailIDToExtraction
+    Public Function returnmaildetail(ByVal node As DevExpress.XtraTreeList.Nodes.TreeListNode) As TypeClass.EmailIDToExtraction
         ' Custom2 holds the auth type. For "OAuth" the stored value is used as it is; every other
         ' type is decrypted first.
-        Dim authtype As String = fnod.GetValue(TreeList2.Columns("Custom2")).ToString
+        Dim authtype As String = node.GetValue(TreeList2.Columns("Custom2")).ToString
         Dim password As String
         If authtype = "OAuth" Then
-            password = fnod.GetValue("Password").ToString
+            password = node.GetValue("Password").ToString
         Else
-            password = EncryptionClass.Decrypt(fnod.GetValue("Password").ToString, "ENCRYPTION_KEY_PLACEHOLDER")
+            password = EncryptionClass.Decrypt(node.GetValue("Password").ToString, "ENCRYPTION_KEY_PLACEHOLDER")
         End If
-        Dim emailid As String = fnod.GetValue(TreeList2.Columns("EmailID")).ToString
-        Dim popserver As String = fnod.GetValue(TreeList2.Columns("Popserver")).ToString
-        Dim port As String = fnod.GetValue(TreeList2.Columns("Port")).ToString
+        Dim emailid As String = node.GetValue(TreeList2.Columns("EmailID")).ToString
+        Dim popserver As String = node.GetValue(TreeList2.Columns("Popserver")).ToString
+        Dim port As String = node.GetValue(TreeList2.Columns("Port")).ToString
         ' CBool accepts "True", "False" or numeric text. Any other text throws
         ' InvalidCastException.
-        Dim issl As Boolean = CBool(fnod.GetValue(TreeList2.Columns("EnableSSL")).ToString)
-        Dim istls As Boolean = CBool(fnod.GetValue(TreeList2.Columns("EnableTLS")).ToString)
-        Dim accounttype As String = fnod.GetValue(TreeList2.Columns("Type")).ToString
+        Dim issl As Boolean = CBool(node.GetValue(TreeList2.Columns("EnableSSL")).ToString)
+        Dim istls As Boolean = CBool(node.GetValue(TreeList2.Columns("EnableTLS")).ToString)
+        Dim accounttype As String = node.GetValue(TreeList2.Columns("Type")).ToString
         ' Commas in the folder list become "|", so "INBOX,Sent" is passed as "INBOX|Sent".
-        Dim foldercount As String = fnod.GetValue(TreeList2.Columns("Custom3")).ToString.Replace(",", "|")
-        Dim subjectlookup As String = fnod.GetValue(TreeList2.Columns("SubjectFilter")).ToString
-        Dim bodylookup As String = fnod.GetValue(TreeList2.Columns("BodyFilter")).ToString
+        Dim folders As String = node.GetValue(TreeList2.Columns("Custom3")).ToString.Replace(",", "|")
+        Dim subjectlookup As String = node.GetValue(TreeList2.Columns("SubjectFilter")).ToString
+        Dim bodylookup As String = node.GetValue(TreeList2.Columns("BodyFilter")).ToString
         Dim mailaccount As TypeClass.EmailIDToExtraction
         mailaccount.AccountName = emailid
         mailaccount.POPServer = popserver
@@ -220,7 +215,7 @@ Partial Public Class Form1
         mailaccount.EnableSSL = issl
         mailaccount.EnableTLS = istls
         mailaccount.AccountType = accounttype
-        mailaccount.Folders = foldercount
+        mailaccount.Folders = folders
         mailaccount.AuthType = authtype
         mailaccount.SubjectFilter = subjectlookup
         mailaccount.BodyFilter = bodylookup
@@ -246,13 +241,13 @@ Partial Public Class Form1
                 Return
             End If
         Else
-            mailmanmodule1 = New GetEmailFromAccountPop(mailaccount)
-            mailmanmodule1.Getemailbody = processemailbody
-            mailmanmodule1.Saveattachment = processattachment
-            mailmanmodule1.Attachdir = attachdir
-            mailmanmodule1.Getemailbundle()
-            If mailmanmodule1.Issuccess = False Then
-                e.Result = mailmanmodule1.Errordetails
+            popmodule1 = New GetEmailFromAccountPop(mailaccount)
+            popmodule1.Getemailbody = processemailbody
+            popmodule1.Saveattachment = processattachment
+            popmodule1.Attachdir = attachdir
+            popmodule1.Getemailbundle()
+            If popmodule1.Issuccess = False Then
+                e.Result = popmodule1.Errordetails
                 e.Cancel = BackgroundWorker2.CancellationPending
                 Return
             End If
@@ -286,10 +281,10 @@ Partial Public Class Form1
         ' added.
         Me.Invoke(New UpdateProgressDelegate(AddressOf Addemailfromimap), emailtypecla)
     End Sub
-    Private Sub mailmanmodule1_sendnotice(noticedetails As String) Handles mailmanmodule1.Sendnotice
+    Private Sub popmodule1_sendnotice(noticedetails As String) Handles popmodule1.Sendnotice
         BackgroundWorker2.ReportProgress(0, noticedetails)
     End Sub
-    Private Sub mailmanmodule1_sendprogress(progress As String, totalcon As Boolean, actprog As Boolean) Handles mailmanmodule1.Sendprogress
+    Private Sub popmodule1_sendprogress(progress As String, totalcon As Boolean, actprog As Boolean) Handles popmodule1.Sendprogress
         If totalcon = True Then
             BackgroundWorker2.ReportProgress(CInt(progress), "Count completed.")
         Else
@@ -300,7 +295,7 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub mailmanmodule1_Sendresult(emailtypecla As TypeClass.emaildata) Handles mailmanmodule1.Sendresult
+    Private Sub popmodule1_Sendresult(emailtypecla As TypeClass.emaildata) Handles popmodule1.Sendresult
         ' POP results go through the same handler as IMAP results.
         Me.Invoke(New UpdateProgressDelegate(AddressOf Addemailfromimap), emailtypecla)
     End Sub
@@ -472,8 +467,8 @@ Partial Public Class Form1
             If Not imapmodule1 Is Nothing Then
                 imapmodule1.Cancelcurrenttask = True
             End If
-            If mailmanmodule1 IsNot Nothing Then
-                mailmanmodule1.Cancelcurrenttask = True
+            If popmodule1 IsNot Nothing Then
+                popmodule1.Cancelcurrenttask = True
             End If
 
         End If
