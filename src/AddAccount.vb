@@ -19,9 +19,6 @@ Public Class AddAccount
         Dim encpass As String = EncryptionClass.Encrypt(TextEdit2.Text, "ENCRYPTION_KEY_PLACEHOLDER")
         Dim folderlist As String = "All Folders"
 
-        'Load the connection string directly from the settings.
-        Dim myconstring As String
-        myconstring = My.Settings.AccountStoreConnectionString
 
         If ToggleSwitch1.IsOn = True Then
             For Each item As Object In CheckedListBoxControl1.CheckedItems
@@ -38,7 +35,7 @@ Public Class AddAccount
         End If
 
 
-        Dim conn As OleDbConnection = New OleDbConnection(myconstring)
+        Dim conn As OleDbConnection = New OleDbConnection(My.Settings.AccountStoreConnectionString)
         conn.Open()
         Dim myquery = "SELECT COUNT(AccName) as AccountNumber FROM Table1 WHERE AccName=? AND Custom2='Plain'"
         Dim cmd As OleDbCommand = New OleDbCommand(myquery, conn)
@@ -55,10 +52,10 @@ Public Class AddAccount
         ' inserted and the account is only added to the main list. Keep the values in both
         ' AppendNode arrays in the same order.
         If datacount > 0 Then
-            Dim nodes As TreeListNode = Nothing
+            Dim parentnode As TreeListNode = Nothing
 
             Dim checkacctype As New CheckAccountType
-            Form1.TreeList2.AppendNode(New Object() {LookUpEdit1.Text, TextEdit3.Text, SpinEdit1.Value, encpass, CheckEdit1.Checked, CheckEdit4.Checked, "0", "0", checkacctype.returnacctype(CInt(SpinEdit1.Value)), folderlist, "Plain", txtsearch, txtexclude}, nodes)
+            Form1.TreeList2.AppendNode(New Object() {LookUpEdit1.Text, TextEdit3.Text, SpinEdit1.Value, encpass, CheckEdit1.Checked, CheckEdit4.Checked, "0", "0", checkacctype.returnacctype(CInt(SpinEdit1.Value)), folderlist, "Plain", txtsearch, txtexclude}, parentnode)
 
         Else
             Dim myinsertquery As String = "INSERT INTO Table1 (AccName, AccPass, Popserver, Popport, EnableSSL, EnableTLS, Custom1, Custom2, Custom3) VALUES (?,?,?,'" & SpinEdit1.Value & "','" & CheckEdit1.Checked & "','" & CheckEdit4.Checked & "',?,'Plain',?)"
@@ -73,10 +70,10 @@ Public Class AddAccount
             Dim recordsaffected As Integer = cmdinsert.ExecuteNonQuery()
 
             If recordsaffected > 0 Then
-                Dim nodes As TreeListNode = Nothing
+                Dim parentnode As TreeListNode = Nothing
 
                 Dim checkacctype As New CheckAccountType
-                Form1.TreeList2.AppendNode(New Object() {LookUpEdit1.Text, TextEdit3.Text, SpinEdit1.Value, encpass, CheckEdit1.Checked, CheckEdit4.Checked, "0", "0", checkacctype.returnacctype(CInt(SpinEdit1.Value)), folderlist, "Plain", txtsearch, txtexclude}, nodes)
+                Form1.TreeList2.AppendNode(New Object() {LookUpEdit1.Text, TextEdit3.Text, SpinEdit1.Value, encpass, CheckEdit1.Checked, CheckEdit4.Checked, "0", "0", checkacctype.returnacctype(CInt(SpinEdit1.Value)), folderlist, "Plain", txtsearch, txtexclude}, parentnode)
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("An error occured while entering the data into Account Store. Please contact support team to resolve the issue.", "Extract Any Mail Ultimate", MessageBoxButtons.OK)
 
@@ -97,15 +94,12 @@ Public Class AddAccount
         Try
             If validateacc.IsValidEmailAddress(LookUpEdit1.Text) Then
 
-                'Load the connection string directly from the settings.
-                Dim myconstring As String
-                myconstring = My.Settings.AccountStoreConnectionString
 
                 Dim email As String() = LookUpEdit1.Text.Split("@"c)
                 ' The domain is lowercased before it is compared with Custom1.
                 Dim domainname As String = LCase(email(1))
 
-                Dim conn As OleDbConnection = New OleDbConnection(myconstring)
+                Dim conn As OleDbConnection = New OleDbConnection(My.Settings.AccountStoreConnectionString)
                 conn.Open()
                 Dim myqry As String = "SELECT TOP 1 Popserver, Popport, EnableSSL, EnableTLS, Custom1 FROM Table1 WHERE Custom1=? AND Custom2='Plain'"
                 Dim cmd As OleDbCommand = New OleDbCommand(myqry, conn)
