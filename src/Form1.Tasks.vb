@@ -276,10 +276,10 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub imapmodule1_Sendresult(emailtypecla As TypeClass.emaildata) Handles imapmodule1.Sendresult
+    Private Sub imapmodule1_Sendresult(batch As TypeClass.emaildata) Handles imapmodule1.Sendresult
         ' Invoke moves the row insert onto the UI thread and blocks the worker until the rows are
         ' added.
-        Me.Invoke(New UpdateProgressDelegate(AddressOf Addemailfromimap), emailtypecla)
+        Me.Invoke(New UpdateProgressDelegate(AddressOf Addemailfromimap), batch)
     End Sub
     Private Sub popmodule1_sendnotice(noticedetails As String) Handles popmodule1.Sendnotice
         BackgroundWorker2.ReportProgress(0, noticedetails)
@@ -295,9 +295,9 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub popmodule1_Sendresult(emailtypecla As TypeClass.emaildata) Handles popmodule1.Sendresult
+    Private Sub popmodule1_Sendresult(batch As TypeClass.emaildata) Handles popmodule1.Sendresult
         ' POP results go through the same handler as IMAP results.
-        Me.Invoke(New UpdateProgressDelegate(AddressOf Addemailfromimap), emailtypecla)
+        Me.Invoke(New UpdateProgressDelegate(AddressOf Addemailfromimap), batch)
     End Sub
     Private Sub BackgroundWorker2_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles BackgroundWorker2.ProgressChanged
         Dim action As String = e.UserState.ToString
@@ -510,8 +510,8 @@ Partial Public Class Form1
                         Dim path As String = XtraSaveFileDialog1.FileName
                         ' Only the last three characters are compared, so ".xlsx" arrives here as
                         ' "lsx". Unlisted extensions write nothing but still report success.
-                        Dim extent As String = path.Substring(path.Length - 3)
-                        Select Case extent
+                        Dim extension As String = path.Substring(path.Length - 3)
+                        Select Case extension
                             Case "txt"
                                 ' Hiding columns 1 to 7 leaves only the EmailID column in the text
                                 ' file.

@@ -15,7 +15,7 @@ Public Class GetEmailFromAccountPop
     Public Property Errordetails As String = ""
     Public Event Sendnotice(noticedetails As String)
     Public Event Sendprogress(progress As String, totalcon As Boolean, actprog As Boolean)
-    Public Event Sendresult(emailtypecla As TypeClass.emaildata)
+    Public Event Sendresult(batch As TypeClass.emaildata)
 
     Sub New(ByVal account As TypeClass.EmailIDToExtraction)
         Me.account = account
